@@ -1,3 +1,6 @@
+Imports System.IO
+Imports System.Text
+
 Public Class FormMain
 
     Public m_clsInitDataXml As ClsInitDataXml
@@ -66,6 +69,42 @@ Public Class FormMain
     Private Sub btnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
 
         SetInitData()
+
+        Dim stInputFile As String = m_clsInitDataXml.m_clsInitData.clsInit.stInputFile
+        If Not File.Exists(stInputFile) Then
+            lblMessage.Text = "入力元ファイルがありません: " & stInputFile
+            Exit Sub
+        End If
+
+        Dim recodeDatas As New ClsRecodeDatas()
+        Dim recodeData As ClsRecodeData = Nothing
+        Using parser As New FileIO.TextFieldParser(stInputFile, Encoding.GetEncoding("Shift_JIS"))
+            parser.SetDelimiters(",")
+            ' 1行目は項目名
+            Dim stKeys As String() = parser.ReadFields()
+            Do While Not parser.EndOfData
+                Dim stFields As String() = parser.ReadFields()
+                Dim lineData As New ClsRecodeData()
+                For index As Integer = 0 To stKeys.Length - 1
+                    lineData.SetData(stKeys(index), stFields(index))
+                Next
+                ' 受注番号が前の行と同じ場合は、同じ受注の商品が続く
+                If recodeData Is Nothing OrElse recodeData.st_Bango <> lineData.st_Bango Then
+                    recodeData = lineData
+                    recodeDatas.clsRecodeDataCollection.Add(recodeData)
+                End If
+                Dim goods As New ClsGoods()
+                goods.strGoodsName = lineData.st_Syohinmei
+                goods.strGoodsNo = lineData.st_Kataban
+                goods.strTanka = lineData.st_Tanka
+                goods.strSuryo = lineData.st_Suryo
+                recodeData.clsGoods(Array.IndexOf(recodeData.clsGoods, Nothing)) = goods
+            Loop
+        End Using
+
+        m_clsRecodeDataXml.m_RecodeData = recodeDatas
+        m_clsRecodeDataXml.Serialize()
+        lblMessage.Text = recodeDatas.clsRecodeDataCollection.Count & "件の受注を取り込みました。"
 
     End Sub
 
