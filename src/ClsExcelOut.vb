@@ -5,6 +5,18 @@ Public Class ClsExcelOut
   ' エクセル出力準備
   '---------------------------------
   Public Shared Sub ExcelOutBefore(ByRef xlBook As Object)
+    ' DEF_ITEM_KEYはClsRecodeDataの生成で設定される
+    Dim recodeData As New ClsRecodeData()
+    Dim iItemMax As Integer = ClsRecodeData.DEF_ITEM_KEY.Length
+    Dim xlSheet As Object = xlBook.Worksheets("Sheet1")
+    Dim xlRange As Object
+
+    ' 1行目に項目名(ExcelOutDataListが2行目から設定する列)
+    xlRange = xlSheet.Range(xlSheet.Cells(1, 2), xlSheet.Cells(1, iItemMax + 1))
+    xlRange.Value = ClsRecodeData.DEF_ITEM_KEY
+
+    xlSheet = Nothing
+
   End Sub
   '---------------------------------
   ' エクセルデータ出力
@@ -139,7 +151,7 @@ Public Class ClsExcelOut
             For in2 As Integer = 0 To recodeData.clsGoods.Length - 1
               ' タイトル出力
               If iy = 2 Then
-                xlRange = xlWorkSheet.Cells(iy, in1 + im + 2)
+                xlRange = xlWorkSheet.Cells(1, in1 + im + 2)
                 xlRange.Value = initGoods.stName
               End If
               Dim goods As ClsGoods

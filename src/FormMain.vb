@@ -1,3 +1,4 @@
+Imports System.Collections.ObjectModel
 Imports System.IO
 Imports System.Text
 
@@ -112,6 +113,36 @@ Public Class FormMain
     Private Sub btnOutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOutput.Click
 
         SetInitData()
+
+        Dim clsInit As ClsInit = m_clsInitDataXml.m_clsInitData.clsInit
+        Dim orders As Collection(Of ClsRecodeData) = m_clsRecodeDataXml.m_RecodeData.clsRecodeDataCollection
+
+        ' 集計対象の範囲(0:範囲内,1:範囲外)。Data.xmlには保存されないので出力のたびに設定する
+        For Each recodeData As ClsRecodeData In orders
+            If Val(recodeData.st_Bango) >= clsInit.iStartNo AndAlso Val(recodeData.st_Bango) <= clsInit.iEndNo Then
+                recodeData.SetNoRange(0)
+            Else
+                recodeData.SetNoRange(1)
+            End If
+            If IsDate(recodeData.st_Zyutyubi) AndAlso CDate(recodeData.st_Zyutyubi).Date >= CDate(clsInit.stStartDay) _
+                AndAlso CDate(recodeData.st_Zyutyubi).Date <= CDate(clsInit.stEndDay) Then
+                recodeData.SetDataRange(0)
+            Else
+                recodeData.SetDataRange(1)
+            End If
+        Next
+
+        Dim xlApp As Object = CreateObject("Excel.Application")
+        Dim xlBook As Object = xlApp.Workbooks.Add()
+        ClsExcelOut.ExcelOutBefore(xlBook)
+        ClsExcelOut.ExcelOutDataList(xlBook, orders)
+        ClsExcelOut.ExcelOutDataSelect(xlBook, orders, m_clsInitDataXml)
+
+        Dim stOutputFile As String = Path.Combine(clsInit.stOutputPath, clsInit.stOutputFile & ".xls")
+        xlBook.SaveAs(stOutputFile)
+        xlBook.Close()
+        xlApp.Quit()
+        lblMessage.Text = stOutputFile & " に出力しました。"
 
     End Sub
 End Class

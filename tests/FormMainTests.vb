@@ -1,6 +1,19 @@
 Public Class FormMainTests
     Inherits WorkFolder
 
+    ' 3件の受注: 101は2行で2商品、住所に「,」を含む
+    Private Sub ImportSales(ByVal form As FormMain)
+        Dim stCsv As String = Path.Combine(m_strFolder, "Sales.csv")
+        File.WriteAllLines(stCsv, {
+            "受注番号,受注日,名前(担当者名),住所,商品名,型番,単価,数量,ほか",
+            "101,2026/12/01,山田太郎,""東京都港区1-2,3F"",りんご,A-1,100,2,x",
+            "101,2026/12/01,山田太郎,""東京都港区1-2,3F"",みかん,B-2,50,3,x",
+            "102,2026/12/02,佐藤次郎,大阪市,りんご,A-1,100,5,y",
+            "103,2026/12/20,鈴木花子,札幌市,ぶどう,C-3,300,1,z"}, Text.Encoding.GetEncoding("Shift_JIS"))
+        form.txtInputFile.Text = stCsv
+        form.btnImport.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub ButtonSavesWindowValuesToSettings()
         Using form As New FormMain()
@@ -26,17 +39,9 @@ Public Class FormMainTests
 
     <Fact>
     Public Sub ImportReadsOrdersWithGoodsAndKeepsThemWhenFileIsMissing()
-        Dim stCsv As String = Path.Combine(m_strFolder, "Sales.csv")
-        File.WriteAllLines(stCsv, {
-            "受注番号,名前(担当者名),住所,商品名,型番,単価,数量,ほか",
-            "101,山田太郎,""東京都港区1-2,3F"",りんご,A-1,100,2,x",
-            "101,山田太郎,""東京都港区1-2,3F"",みかん,B-2,50,3,x",
-            "102,佐藤次郎,大阪市,りんご,A-1,100,5,y",
-            "103,鈴木花子,札幌市,ぶどう,C-3,300,1,z"}, Text.Encoding.GetEncoding("Shift_JIS"))
         Using form As New FormMain()
             form.Show()
-            form.txtInputFile.Text = stCsv
-            form.btnImport.PerformClick()
+            ImportSales(form)
             Assert.Equal("3件の受注を取り込みました。", form.lblMessage.Text)
 
             Dim recodeDataXml As New ClsRecodeDataXml()
@@ -58,4 +63,37 @@ Public Class FormMainTests
         storedXml.Deserialize()
         Assert.Equal(3, storedXml.m_RecodeData.clsRecodeDataCollection.Count)
     End Sub
+
+    <Fact>
+    Public Sub OutputLeavesOrdersOutsideTheRangeOutOfSheetTwoOnly()
+        Dim initDataXml As New ClsInitDataXml()
+        initDataXml.m_clsInitData.clsItemCollection.Add(New ClsInitItem() With {.stName = "受注番号"})
+        initDataXml.Serialize()
+        Dim stOutputFile As String = Path.Combine(m_strFolder, "出力.xls")
+
+        Using form As New FormMain()
+            form.Show()
+            ImportSales(form)
+            form.txtStartNo.Text = "102"
+            form.txtEndNo.Text = "102"
+            form.txtStartDay.Text = "2026/12/01"
+            form.txtEndDay.Text = "2026/12/10"
+            form.txtOutputPath.Text = m_strFolder
+            form.txtOutputFile.Text = "出力"
+            form.btnOutput.PerformClick()
+            Assert.Equal(stOutputFile & " に出力しました。", form.lblMessage.Text)
+            Assert.Equal({"受注番号", "101", "102", "103", "Sheet2", "", "102"}, SecondColumn(stOutputFile))
+
+            form.rbtnDay.Checked = True
+            form.btnOutput.PerformClick()
+            Assert.Equal({"受注番号", "101", "102", "103", "Sheet2", "", "101", "102"}, SecondColumn(stOutputFile))
+        End Using
+    End Sub
+
+    ' 出力ファイルの Sheet1 以降の各行の B 列(シート名の行はその名前)
+    Private Shared Function SecondColumn(ByVal stFile As String) As String()
+        Dim lines As String() = File.ReadAllLines(stFile)
+        Assert.Equal("Sheet1", lines(0))
+        Return lines.Skip(1).Select(Function(line) If(line.Contains(vbTab), line.Split(vbTab)(1), line)).ToArray()
+    End Function
 End Class
