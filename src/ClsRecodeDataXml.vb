@@ -3,7 +3,7 @@ Imports System.Xml
 Imports System.Xml.Serialization
 
 ''' <summary>
-''' Holds records in memory and saves or loads them as Data.xml; failures are traced, not rethrown.
+''' Holds records in memory and saves or loads them as Data.xml; failures are traced, not rethrown, and a failed save is shown.
 ''' </summary>
 Public Class ClsRecodeDataXml
     ' 保存先ファイル
@@ -34,6 +34,7 @@ Public Class ClsRecodeDataXml
                 serializer.Serialize(fs, m_RecodeData)
             End Using
         Catch ex As Exception
+            MessageBox.Show("受注データを保存できませんでした。" & vbCrLf & ex.Message)
             Trace.WriteLine("---------------------------------")
             Trace.WriteLine("例外がスローされました。詳細は次の通り。")
             Dim sEx As String = ""
@@ -50,7 +51,7 @@ Public Class ClsRecodeDataXml
         Try
             Dim serializer As New XmlSerializer(GetType(ClsRecodeDatas))
 
-            Using fs As New FileStream(m_strFileName, FileMode.Open)
+            Using fs As New FileStream(m_strFileName, FileMode.Open, FileAccess.Read)
                 ' If reading fails, the records held before stay unchanged.
                 m_RecodeData = DirectCast(serializer.Deserialize(fs), ClsRecodeDatas)
             End Using

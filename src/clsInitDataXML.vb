@@ -128,7 +128,8 @@ Public Class ClsInitDataXml
         serializer.Serialize(fs, m_clsInitData)
       End Using
     Catch ex As Exception
-      ' Failures are only traced; callers are not told that the save failed.
+      ' 保存できなかったことを利用者に知らせる
+      MessageBox.Show("設定を保存できませんでした。" & vbCrLf & ex.Message)
       System.Diagnostics.Trace.WriteLine("---------------------------------")
       System.Diagnostics.Trace.WriteLine("例外がスローされました。詳細は次の通り。")
 
@@ -150,7 +151,7 @@ Public Class ClsInitDataXml
 
       ' FileMode.Open fails when the file is missing. m_clsInitData is assigned only after a full
       ' read, so on any failure it keeps its prior contents.
-      Using fs As New System.IO.FileStream(m_strFileName, FileMode.Open)
+      Using fs As New System.IO.FileStream(m_strFileName, FileMode.Open, FileAccess.Read)
         ' シリアライズ実行
         m_clsInitData = DirectCast(serializer.Deserialize(fs), ClsInitData)
       End Using

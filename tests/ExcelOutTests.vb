@@ -53,14 +53,15 @@ Public Class ExcelOutTests
             Next
         End With
         Dim orders As New Collection(Of ClsRecodeData)()
-        orders.Add(NewOrder("101", "山田", "りんご(赤)", "2", "みかん", "3"))
+        ' 最初の受注にない商品の欄は空のまま(商品名は1行目だけ)
+        orders.Add(NewOrder("101", "山田", "りんご(赤)", "2"))
         orders.Add(NewOrder("102", "", "みかん", "4"))
 
         Dim xlBook As Object = NewBook()
         ClsExcelOut.ExcelOutDataSelect(xlBook, orders, initDataXml)
         Dim xlSheet As Object = xlBook.Worksheets("Sheet2")
         Assert.Equal({"りんご", "みかん"}, {xlSheet.Cells(1, 3).Value, xlSheet.Cells(1, 4).Value})
-        Assert.Equal({"101", "2", "3", "住所101"}, {xlSheet.Cells(2, 2).Value, xlSheet.Cells(2, 3).Value, xlSheet.Cells(2, 4).Value, xlSheet.Cells(2, 6).Value})
+        Assert.Equal({"101", "2", Nothing, "住所101"}, {xlSheet.Cells(2, 2).Value, xlSheet.Cells(2, 3).Value, xlSheet.Cells(2, 4).Value, xlSheet.Cells(2, 6).Value})
         Assert.Equal({"102", Nothing, "4"}, {xlSheet.Cells(3, 2).Value, xlSheet.Cells(3, 3).Value, xlSheet.Cells(3, 4).Value})
 
         ' 削除以外のみ出力: 名前のない受注は出さない
