@@ -80,7 +80,7 @@ Public Class ClsExcelOut
   ' エクセルデータ出力(選別)
   '---------------------------------
   Public Shared Overloads Sub ExcelOutDataSelect(ByRef xlBook As Object, ByVal clsRecodeDataCollection As Collection(Of ClsRecodeData), ByVal clsInitDataXml As ClsInitDataXml)
-    Dim clsGoodsCollecttion As Collection(Of ClsInitGoods) = clsInitDataXml.m_clsInitData.clsGoodsCollection
+    Dim clsGoodsCollection As Collection(Of ClsInitGoods) = clsInitDataXml.m_clsInitData.clsGoodsCollection
     Dim clsItemCollection As Collection(Of ClsInitItem) = clsInitDataXml.m_clsInitData.clsItemCollection
     Dim ix As Integer = 0
     Dim iy As Integer = 0
@@ -117,10 +117,10 @@ Public Class ClsExcelOut
         End If
       End If
 
-      ' A range check always applies; iRangeMode only picks whether GetDataRange or GetNoRange
+      ' A range check always applies; iRangeMode only picks whether GetDateRange or GetNoRange
       ' decides. Skipped records take no row.
       If clsInitDataXml.m_clsInitData.clsInit.iRangeMode = 1 Then
-        If recodeData.GetDataRange = 1 Then
+        If recodeData.GetDateRange = 1 Then
           Continue For
         End If
       Else
@@ -147,7 +147,7 @@ Public Class ClsExcelOut
           Next
         Else
           ' 商品一覧の処理
-          For Each initGoods As ClsInitGoods In clsGoodsCollecttion
+          For Each initGoods As ClsInitGoods In clsGoodsCollection
             For in2 As Integer = 0 To recodeData.clsGoods.Length - 1
               ' タイトル出力
               If iy = 2 Then

@@ -105,7 +105,7 @@ Public Class ClsRecodeData
 
     End Sub
 
-    Public Function GetDataRange() As Int32
+    Public Function GetDateRange() As Int32
 
         Return iDateRange
 
@@ -114,7 +114,7 @@ Public Class ClsRecodeData
     ''' <summary>
     ''' This pair reads and writes iDateRange. Its only default is the 0 set in the constructor.
     ''' </summary>
-    Public Sub SetDataRange(ByVal iFlg As Int32)
+    Public Sub SetDateRange(ByVal iFlg As Int32)
 
         iDateRange = iFlg
 

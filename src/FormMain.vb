@@ -126,9 +126,9 @@ Public Class FormMain
             End If
             If IsDate(recodeData.st_Zyutyubi) AndAlso CDate(recodeData.st_Zyutyubi).Date >= CDate(clsInit.stStartDay) _
                 AndAlso CDate(recodeData.st_Zyutyubi).Date <= CDate(clsInit.stEndDay) Then
-                recodeData.SetDataRange(0)
+                recodeData.SetDateRange(0)
             Else
-                recodeData.SetDataRange(1)
+                recodeData.SetDateRange(1)
             End If
         Next
 
