@@ -30,7 +30,6 @@ Public Class ClsExcelOut
     Dim xlSheet As Object = Nothing
     Dim xlWorkSheet As Object
     Dim xlRange As Object
-    Dim xlComAp As Object
 
     ix = 0
     iy = 0
@@ -66,7 +65,6 @@ Public Class ClsExcelOut
 
     ' Borders are drawn only when at least five rows were written (rows 2 to 6).
     If iy > 6 Then
-      xlComAp = CreateObject("Excel.Application")
       xlRange = xlWorkSheet.Range(xlWorkSheet.Cells(2, 2), xlWorkSheet.Cells(iy - 1, iItemMax - 1 + 1 + 2))
       xlRange.Borders.LineStyle = 1
 
@@ -91,7 +89,6 @@ Public Class ClsExcelOut
     Dim xlSheet As Object = Nothing
     Dim xlWorkSheet As Object
     Dim xlRange As Object
-    Dim xlComAp As Object
 
     ix = 0
     iy = 0
@@ -154,8 +151,7 @@ Public Class ClsExcelOut
                 xlRange = xlWorkSheet.Cells(1, in1 + im + 2)
                 xlRange.Value = initGoods.stName
               End If
-              Dim goods As ClsGoods
-              goods = CType(recodeData.clsGoods.GetValue(in2), ClsGoods)
+              Dim goods As ClsGoods = recodeData.clsGoods(in2)
               If goods Is Nothing Then
                 ' The goods array is read up to its first Nothing entry; later entries are
                 ' ignored.
@@ -182,7 +178,6 @@ Public Class ClsExcelOut
     Next
 
     If iy > 6 Then
-      xlComAp = CreateObject("Excel.Application")
       ' The border width follows the DEF_ITEM_KEY count, not the configured items and goods.
       xlRange = xlWorkSheet.Range(xlWorkSheet.Cells(2, 2), xlWorkSheet.Cells(iy - 1, iItemMax - 1 + 1 + 2))
       xlRange.Borders.LineStyle = 1

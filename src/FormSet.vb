@@ -17,8 +17,6 @@ Public Class FormSet
 
     Private Sub FormSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim stListName As String = "商品一覧"
-
         Dim recodeData As New ClsRecodeData()
         ' Stops at Length - 2, so the last DEF_ITEM_KEY entry is never offered; with 5 keys, only
         ' indices 0 to 3 are listed.
